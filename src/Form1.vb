@@ -214,7 +214,7 @@ Public Class Form1
 
     '繰り返しノード数
     If IsNumeric(TextBox3.Text) Then
-      ACnt = Long.Parse(TextBox3.Text) * [ENUM]
+      ACnt = CLng(TextBox3.Text) * [ENUM]
       If ACnt <= 0 Then
         TextBox3.Text = ""
         Exit Sub

@@ -60,6 +60,10 @@ Public Class Form1Tests
       If I > R Then Assert.False(code >= 10 And code <= 14, text(I))
     Next
     form.Close()
+    '小数点つきの数も同じノード数になる
+    form = Click("Button6", "5.0")
+    Assert.Equal(20, Lines(form, "TextBox1").Length)
+    form.Close()
   End Sub
 
   <Fact>
