@@ -208,13 +208,13 @@ Public Class Form1
 #Region " チェック対象ネットワークを生成する関数 B"
   Private Sub MakeNetWorkB()
 
-    Dim [ENUM] As Long = 2
+    Dim LinkPerNode As Long = 2   'ノード１つあたりのリンク数
     ACnt = 0
     Dim I As Long
 
     '繰り返しノード数
     If IsNumeric(TextBox3.Text) Then
-      ACnt = CLng(TextBox3.Text) * [ENUM]
+      ACnt = CLng(TextBox3.Text) * LinkPerNode
       If ACnt <= 0 Then
         TextBox3.Text = ""
         Exit Sub
@@ -236,8 +236,8 @@ Public Class Form1
     For I = 0 To ACnt - 1
       ' Random codes fall in 0 to ACnt/2 - 1 because the upper bound of Next is excluded. With
       ' input 5, ACnt is 10 and codes run 0000 to 0004, so repeats and loops are likely.
-      Fnode(I) = Format(rnd.Next(0, ACnt / [ENUM]), "0000")
-      Tnode(I) = Format(rnd.Next(0, ACnt / [ENUM]), "0000")
+      Fnode(I) = Format(rnd.Next(0, ACnt / LinkPerNode), "0000")
+      Tnode(I) = Format(rnd.Next(0, ACnt / LinkPerNode), "0000")
     Next
 
 
